@@ -28,7 +28,7 @@ Friend Module Firewall
         Return Output.ToString()
     End Function
 
-    ''' <summary>The subjects and start times of the calendar's appointments.</summary>
+    ''' <summary>The calendar's appointments, as Outlook.xml holds them.</summary>
     Function Appointments() As List(Of XElement)
         Return XElement.Load("Outlook.xml").Elements("Appointment").ToList()
     End Function
