@@ -83,8 +83,9 @@ Public Class FormMain
         ' the change back to False is ignored.
         Dim PC1Value As Boolean = CType(SystemState.GetValue(CType(73, SystemProperty)), Boolean)
         If PC1Value = False Then Exit Sub
-        ' A missing or empty property 103 rejects the call before any mode is checked, so even
-        ' Accept All Calls rejects it.
+        ' Accept All Calls takes every call, one with no number too.
+        If RB1.Checked Then Exit Sub
+        ' In the other modes a missing or empty property 103 rejects the call before the mode is checked.
         If String.IsNullOrEmpty(CType(SystemState.GetValue(CType(103, SystemProperty)), String)) Then
             RejectCall()
             Exit Sub

@@ -204,6 +204,8 @@ Partial Public Class FormMain1
 
     Private Sub PhoneOutgoing(ByVal sender As System.Object, ByVal args As Microsoft.WindowsMobile.Status.ChangeEventArgs) Handles PC2.Changed
         If Not CheckBox8.Checked Then Exit Sub
+        ' Logged once, when talking starts, not again when it ends.
+        If Not CType(SystemState.GetValue(CType(80, SystemProperty)), Boolean) Then Exit Sub
         ' Only a call that PC3 marked as outgoing is logged.
         If Not IsLastCallOutGoing Then Exit Sub
         Try
@@ -483,8 +485,8 @@ Partial Public Class FormMain1
     Private Sub MenuItem9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem9.Click
         Dim FormA As FormAddNumbers = New FormAddNumbers(DS.Tables("SMSBlackList"), "SMS Black List Options")
         FormA.ShowDialog()
-        ' Rebuilt so the interceptors reflect the edited list.
-        Call BuildMessageInterception()
+        ' Rebuilt so the interceptors reflect the edited list, while the SMS filter is on.
+        If CheckBox7.Checked Then Call BuildMessageInterception()
     End Sub
 
     Private Sub CheckBox7_CheckStateChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox7.CheckStateChanged

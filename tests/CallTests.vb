@@ -47,6 +47,12 @@ Public Class CallTests
             Assert.DoesNotContain("SMS to", Printed())
             Assert.Equal({"Call from :Unknown () Accepted", "Call from :Unknown () Rejected"}, Subjects())
         End Using
+        ' The older main window's Accept All Calls takes a private number too.
+        Phone.Reset()
+        Using Old As New FormMain()
+            Old.Show()
+            Assert.False(Rejects(""))
+        End Using
     End Sub
 
     <Fact>

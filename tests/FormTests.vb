@@ -87,6 +87,9 @@ Public Class FormTests
             Assert.Equal({":0800555 win a prize"}, Shown)
 
             F.CheckBox7.CheckState = CheckState.Unchecked
+            ' Editing the list while the filter is off leaves it off.
+            WhenDialog(Of FormAddNumbers)(Sub(Numbers) Numbers.Close())
+            F.MenuItem9.PerformClick()
             Phone.Input("sms 0800555 last chance")
             Assert.Contains("SMS from 0800555: last chance", Printed())
             Assert.Equal(1, Main.DumpMsgTable.Rows.Count)
