@@ -85,12 +85,12 @@ Public Class FormMain
         If PC1Value = False Then Exit Sub
         ' Accept All Calls takes every call, one with no number too.
         If RB1.Checked Then Exit Sub
-        ' In the other modes a missing or empty property 103 rejects the call before the mode is checked.
-        If String.IsNullOrEmpty(CType(SystemState.GetValue(CType(103, SystemProperty)), String)) Then
+        ' In the other modes a missing or empty caller number rejects the call before the mode is checked.
+        If String.IsNullOrEmpty(CType(SystemState.GetValue(SystemProperty.PhoneIncomingCallerNumber), String)) Then
             RejectCall()
             Exit Sub
         End If
-        Dim Value As String = CType(SystemState.GetValue(CType(103, SystemProperty)), String)
+        Dim Value As String = CType(SystemState.GetValue(SystemProperty.PhoneIncomingCallerNumber), String)
         ' A value that trims to empty is rejected like a missing one.
         Value = Value.Trim
         If Value.Length = 0 Then
@@ -102,7 +102,7 @@ Public Class FormMain
             SendSMS(Value)
             AddAppointment("Call Firewall Rejected:" + Value)
         ElseIf RB3.Checked Then
-            If IsNothing(SystemState.GetValue(CType(101, SystemProperty))) Then
+            If IsNothing(SystemState.GetValue(SystemProperty.PhoneIncomingCallerContactName)) Then
                 RejectCall()
                 SendSMS(Value)
             End If

@@ -100,8 +100,8 @@ Partial Public Class FormMain1
         ' Reordering those Adds changes which list is filtered.
         For Each SupressSMSPhones In DS.Tables(4).Rows
             ' One interceptor per listed number, each holding its own condition on the sender.
-            m1 = New MessageInterception.MessageInterceptor(CType(1, InterceptionAction), True)
-            m1.MessageCondition = New MessageCondition(CType(2, MessageProperty), CType(6, MessagePropertyComparisonType), CType(SupressSMSPhones(0), String), False)
+            m1 = New MessageInterception.MessageInterceptor(InterceptionAction.NotifyAndDelete, True)
+            m1.MessageCondition = New MessageCondition(MessageProperty.Sender, MessagePropertyComparisonType.Contains, CType(SupressSMSPhones(0), String), False)
             MsgInterceptionArraylist.Add(m1)
             AddHandler m1.MessageReceived, AddressOf Me.MessageRecd
         Next
