@@ -158,10 +158,10 @@ Partial Public Class FormMain1
         NewRow("AskMe2") = False
         SettingsTable.Rows.Add(NewRow)
 
-        Dim BLN As DataTable = New DataTable("BlackListPatterns")
-        BLN.Columns.Add("ANumber", Text.GetType)
-        Dim BPT As DataTable = New DataTable("BlackListNumbers")
+        Dim BPT As DataTable = New DataTable("BlackListPatterns")
         BPT.Columns.Add("ANumber", Text.GetType)
+        Dim BLN As DataTable = New DataTable("BlackListNumbers")
+        BLN.Columns.Add("ANumber", Text.GetType)
         Dim WLN As DataTable = New DataTable("WhiteListNumbers")
         WLN.Columns.Add("ANumber", Text.GetType)
         Dim SMSBL As DataTable = New DataTable("SMSBlackList")
@@ -170,8 +170,8 @@ Partial Public Class FormMain1
         CL.Columns.Add("ANumber", Text.GetType)
         DS = New DataSet
         DS.Tables.Add(SettingsTable)
-        DS.Tables.Add(BLN)
         DS.Tables.Add(BPT)
+        DS.Tables.Add(BLN)
         DS.Tables.Add(WLN)
         DS.Tables.Add(SMSBL)
         DS.Tables.Add(CL)
