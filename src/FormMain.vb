@@ -40,11 +40,11 @@ Public Class FormMain
     Public Const SW_MINIMIZE As Integer = 6
     Public Shared DS As DataSet
     Public Shared OS As OutlookSession
-    Private WithEvents PC1 As SystemState
+    Private WithEvents Ringing As SystemState
 
     Private Sub FormMain_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         OS = New OutlookSession
-        PC1 = New Microsoft.WindowsMobile.Status.SystemState(CType(73, SystemProperty))
+        Ringing = New Microsoft.WindowsMobile.Status.SystemState(CType(73, SystemProperty))
         ' The tables must exist before ReadXml so the file's rows load into them.
         CreateNewDataSet()
         ReadDataSet()
@@ -78,11 +78,11 @@ Public Class FormMain
         Application.Exit()
     End Sub
 
-    Private Sub PhoneIncoming(ByVal sender As Object, ByVal args As ChangeEventArgs) Handles PC1.Changed
+    Private Sub PhoneIncoming(ByVal sender As Object, ByVal args As ChangeEventArgs) Handles Ringing.Changed
         ' Changed fires on every change of property 73. Only a True value goes on to screening, so
         ' the change back to False is ignored.
-        Dim PC1Value As Boolean = CType(SystemState.GetValue(CType(73, SystemProperty)), Boolean)
-        If PC1Value = False Then Exit Sub
+        Dim IsRinging As Boolean = CType(SystemState.GetValue(CType(73, SystemProperty)), Boolean)
+        If IsRinging = False Then Exit Sub
         ' Accept All Calls takes every call, one with no number too.
         If RB1.Checked Then Exit Sub
         ' In the other modes a missing or empty caller number rejects the call before the mode is checked.

@@ -36,9 +36,9 @@ Partial Public Class FormMain1
     Dim TS As TimeSpan
     Dim MinutesToAddToAppointment As Integer
 
-    Dim WithEvents PC1 As SystemState
-    Dim WithEvents PC2 As SystemState
-    Dim WithEvents PC3 As SystemState
+    Dim WithEvents Ringing As SystemState
+    Dim WithEvents Talking As SystemState
+    Dim WithEvents Dialing As SystemState
 
 
     Private Sub FormMain1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -47,9 +47,9 @@ Partial Public Class FormMain1
             ' any error and leaves the remaining controls at their designer defaults.
             ComboBox1.SelectedIndex = 0
             OS = New OutlookSession()
-            PC1 = New SystemState(CType(73, SystemProperty))
-            PC2 = New SystemState(CType(80, SystemProperty))
-            PC3 = New SystemState(CType(74, SystemProperty))
+            Ringing = New SystemState(CType(73, SystemProperty))
+            Talking = New SystemState(CType(80, SystemProperty))
+            Dialing = New SystemState(CType(74, SystemProperty))
 
             ' The schema must exist before ReadDataSet runs. The file is written with
             ' IgnoreSchema, so column types come only from CreateNewDataSet.
@@ -178,12 +178,12 @@ Partial Public Class FormMain1
     End Sub
 
     ''' <summary>
-    ''' Set by the PC3 handler and cleared by the PC1 handler. PhoneOutgoing logs only when the
-    ''' latest of these two events was PC3.
+    ''' Set by the Dialing handler and cleared by the Ringing handler. PhoneOutgoing logs only when the
+    ''' latest of these two events was Dialing.
     ''' </summary>
     Dim IsLastCallOutGoing As Boolean
 
-    Private Sub PhoneOutgoingDialing(ByVal sender As System.Object, ByVal args As Microsoft.WindowsMobile.Status.ChangeEventArgs) Handles PC3.Changed
+    Private Sub PhoneOutgoingDialing(ByVal sender As System.Object, ByVal args As Microsoft.WindowsMobile.Status.ChangeEventArgs) Handles Dialing.Changed
         IsLastCallOutGoing = True
         If Not Me.CheckBox9.Checked Then Exit Sub
         Try
@@ -202,11 +202,11 @@ Partial Public Class FormMain1
         End Try
     End Sub
 
-    Private Sub PhoneOutgoing(ByVal sender As System.Object, ByVal args As Microsoft.WindowsMobile.Status.ChangeEventArgs) Handles PC2.Changed
+    Private Sub PhoneOutgoing(ByVal sender As System.Object, ByVal args As Microsoft.WindowsMobile.Status.ChangeEventArgs) Handles Talking.Changed
         If Not CheckBox8.Checked Then Exit Sub
         ' Logged once, when talking starts, not again when it ends.
         If Not CType(SystemState.GetValue(CType(80, SystemProperty)), Boolean) Then Exit Sub
-        ' Only a call that PC3 marked as outgoing is logged.
+        ' Only a call that Dialing marked as outgoing is logged.
         If Not IsLastCallOutGoing Then Exit Sub
         Try
             Dim SentTo As String = ""
@@ -241,12 +241,12 @@ Partial Public Class FormMain1
         End Try
     End Sub
 
-    Private Sub PhoneIncoming(ByVal sender As System.Object, ByVal args As ChangeEventArgs) Handles PC1.Changed
+    Private Sub PhoneIncoming(ByVal sender As System.Object, ByVal args As ChangeEventArgs) Handles Ringing.Changed
         IsLastCallOutGoing = False
-        ' Reads the same property PC1 watches. The handler runs on every change of it, so nothing
+        ' Reads the same property Ringing watches. The handler runs on every change of it, so nothing
         ' is done when it turns false.
-        Dim IsPhoneOn As Boolean = CType(SystemState.GetValue(CType(73, SystemProperty)), Boolean)
-        If Not IsPhoneOn Then Exit Sub
+        Dim IsRinging As Boolean = CType(SystemState.GetValue(CType(73, SystemProperty)), Boolean)
+        If Not IsRinging Then Exit Sub
         ' A missing caller number is handled the same way in every mode, Accept All included. It
         ' is rejected only if "Reject Unknown / Private Calls" is checked. No SMS is sent because
         ' there is no number to reply to.
