@@ -110,33 +110,33 @@ Public Class FormMain
             ' Patterns are prefixes, so "0900" matches "0900123". An empty pattern matches every
             ' number. The first match rejects and returns, so at most one reply goes out.
             For Each row As DataRow In DS.Tables("BlackListPatterns").Rows
-                Dim Temp As String = CType(row(0), String)
-                If Value.StartsWith(Temp) Then
+                Dim ANumber As String = CType(row(0), String)
+                If Value.StartsWith(ANumber) Then
                     RejectCall()
                     SendSMS(Value)
                     Exit Sub
                 End If
             Next
             For Each row As DataRow In DS.Tables("BlackListNumbers").Rows
-                Dim Temp As String = CType(row(0), String)
+                Dim ANumber As String = CType(row(0), String)
                 ' Exact string match, so "+441..." and "0441..." are different numbers.
-                If Temp = Value Then
+                If ANumber = Value Then
                     RejectCall()
                     SendSMS(Value)
                     Exit Sub
                 End If
             Next
         ElseIf RB4.Checked Then
-            Dim f As Boolean = False
+            Dim Matched As Boolean = False
             ' An empty white list rejects every call.
             For Each row As DataRow In DS.Tables("WhiteListNumbers").Rows
-                Dim Temp As String = CType(row(0), String)
-                If Temp = Value Then
-                    f = True
+                Dim ANumber As String = CType(row(0), String)
+                If ANumber = Value Then
+                    Matched = True
                     Exit For
                 End If
             Next
-            If f = False Then
+            If Matched = False Then
                 RejectCall()
                 SendSMS(Value)
                 Exit Sub
@@ -162,14 +162,14 @@ Public Class FormMain
     Public Sub SendSMS(ByVal SendTo As String)
         If CheckBox1.Checked And TB1.Text.Trim.Length > 0 Then
             If CheckBox2.Checked Then
-                Dim txtName As String = SendTo
+                Dim SentName As String = SendTo
                 Try
-                    txtName = CType(SystemState.GetValue(CType(102, SystemProperty)) + "(" + SystemState.GetValue(CType(106, SystemProperty)) + ")", String)
+                    SentName = CType(SystemState.GetValue(CType(102, SystemProperty)) + "(" + SystemState.GetValue(CType(106, SystemProperty)) + ")", String)
                 Catch ex As Exception
 
                 End Try
                 ' The message box blocks the Changed handler until it is answered.
-                If MsgBox("Do you want to send a SMS to " + txtName + " " + SendTo + " ?", MsgBoxStyle.YesNo, "Call Firewall") = MsgBoxResult.Yes Then
+                If MsgBox("Do you want to send a SMS to " + SentName + " " + SendTo + " ?", MsgBoxStyle.YesNo, "Call Firewall") = MsgBoxResult.Yes Then
                     Send(SendTo, TB1.Text.Trim)
                 End If
             Else

@@ -302,12 +302,12 @@ Partial Public Class FormMain1
         ' Black List Options
         ' =============================================
         If ComboBox1.SelectedIndex = 1 Then
-            Dim PhoneNo As String
+            Dim ANumber As String
             ' Patterns match as prefixes and are checked before exact numbers. The first match
             ' rejects the call and ends the search.
             For Each DR As DataRow In DS.Tables("BlackListPatterns").Rows
-                PhoneNo = CType(DR(0), String)
-                If PhoneNumber.StartsWith(PhoneNo) Then
+                ANumber = CType(DR(0), String)
+                If PhoneNumber.StartsWith(ANumber) Then
                     Call RejectCall()
                     Call SendSMS(PhoneNumber)
                     Call AddAppointment(PhoneNumber, False)
@@ -315,8 +315,8 @@ Partial Public Class FormMain1
                 End If
             Next
             For Each DR As DataRow In DS.Tables("BlackListNumbers").Rows
-                PhoneNo = CType(DR(0), String)
-                If PhoneNo = PhoneNumber Then
+                ANumber = CType(DR(0), String)
+                If ANumber = PhoneNumber Then
                     Call RejectCall()
                     Call SendSMS(PhoneNumber)
                     Call AddAppointment(PhoneNumber, False)
@@ -332,12 +332,12 @@ Partial Public Class FormMain1
         ' =============================================
         If ComboBox1.SelectedIndex = 3 Then
             Dim Matched As Boolean = False
-            Dim PhoneNo As String
+            Dim ANumber As String
             ' Only exact matches count. An empty white list rejects every caller that has a
             ' number.
             For Each DR As DataRow In DS.Tables("WhiteListNumbers").Rows
-                PhoneNo = CType(DR(0), String)
-                If PhoneNo = PhoneNumber Then
+                ANumber = CType(DR(0), String)
+                If ANumber = PhoneNumber Then
                     Matched = True
                     Exit For
                 End If
