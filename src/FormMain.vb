@@ -18,11 +18,10 @@ Public Class FormMain
     Sub PressKey(ByVal key As System.Windows.Forms.Keys)
         ' Only key codes up to 255 fit in a Byte. A larger value throws here, outside the Try.
         Dim kbdKey As Byte = CType(key, Byte)
-        Dim kbdFlags As Integer = KEYEVENTF_UP
         Try
             ' Flags 0 is key-down and KEYEVENTF_UP is the release, so the pair makes one press.
             keybd_event(kbdKey, 0, 0, 0)
-            keybd_event(kbdKey, 0, kbdFlags, 0)
+            keybd_event(kbdKey, 0, KEYEVENTF_UP, 0)
         Catch ex As System.Exception
         End Try
     End Sub
@@ -181,10 +180,8 @@ Public Class FormMain
     Public Sub Send(ByVal SendTo As String, ByVal txt As String)
         Try
             Dim Message As New SmsMessage
-            Dim S As String = txt + " - Fabrikam Call Firewall Generated SMS."
-            Dim Recipient As Recipient = New Recipient(SendTo)
-            Message.To.Add(Recipient)
-            Message.Body = S
+            Message.To.Add(New Recipient(SendTo))
+            Message.Body = txt + " - Fabrikam Call Firewall Generated SMS."
             ' Any failure while building or sending is caught, so screening carries on.
             Message.Send()
         Catch ex As System.Exception
