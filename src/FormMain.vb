@@ -60,17 +60,17 @@ Public Class FormMain
     End Sub
 
     Private Sub CreateNewDataSet()
-        Dim dt1 As New DataTable("BlackListPatterns")
+        Dim BPT As New DataTable("BlackListPatterns")
         ' Me.Text is a String, so ANumber is a string column, which matches the casts of row(0).
-        dt1.Columns.Add("ANumber", Me.Text.GetType)
-        Dim dt2 As New DataTable("BlackListNumbers")
-        dt2.Columns.Add("ANumber", Me.Text.GetType)
-        Dim dt3 As New DataTable("WhiteListNumbers")
-        dt3.Columns.Add("ANumber", Me.Text.GetType)
+        BPT.Columns.Add("ANumber", Me.Text.GetType)
+        Dim BLN As New DataTable("BlackListNumbers")
+        BLN.Columns.Add("ANumber", Me.Text.GetType)
+        Dim WLN As New DataTable("WhiteListNumbers")
+        WLN.Columns.Add("ANumber", Me.Text.GetType)
         DS = New DataSet
-        DS.Tables.Add(dt1)
-        DS.Tables.Add(dt2)
-        DS.Tables.Add(dt3)
+        DS.Tables.Add(BPT)
+        DS.Tables.Add(BLN)
+        DS.Tables.Add(WLN)
     End Sub
 
     Private Sub MenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem1.Click
