@@ -390,7 +390,7 @@ Partial Public Class FormMain1
         End Try
     End Sub
 
-    Private Sub AddAppointment(ByVal no As String, ByVal AcceptReject As Boolean)
+    Private Sub AddAppointment(ByVal no As String, ByVal IsAccepted As Boolean)
         ' Exits before reading caller details when both Accepted and Rejected logging are off.
         If (Not Me.CheckBox5.Checked) And (Not Me.CheckBox6.Checked) Then Exit Sub
         Dim Subject As String = "Call from :"
@@ -400,7 +400,7 @@ Partial Public Class FormMain1
             SentName = CType(SystemState.GetValue(CType(102, SystemProperty)) + "(" + SystemState.GetValue(CType(106, SystemProperty)) + ")", String)
         Catch ex As Exception
         End Try
-        If AcceptReject Then
+        If IsAccepted Then
             If Not Me.CheckBox5.Checked Then Exit Sub
             Subject = Subject & no & " " & SentName & " Accepted"
         Else
